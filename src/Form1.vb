@@ -44,6 +44,7 @@ Public Class Form1
             "  if($event instanceof EntityDamageByEntityEvent){" & vbCrLf &
             "     if($event->getEntity() instanceof Player){" & vbCrLf &
             vbTab & "    $at = $event->getDamager(5);" & vbCrLf &
+            vbTab & "    if(!($at instanceof Player)) return;" & vbCrLf &
             vbTab & "    $id = $at->getInventory()->getItemInHand()->getId();" & vbCrLf &
             vbTab & "     if($id == ")
         ' The item ID is written verbatim as a PHP literal. For example, 276 yields "if($id ==

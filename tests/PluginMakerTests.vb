@@ -85,6 +85,8 @@ Public Class PluginMakerTests
         Dim text = Encoding.ASCII.GetString(once)
         Assert.StartsWith("<?php" & vbCrLf, text)
         Assert.Contains("use pocketmine\Player;", text)
+        ' Only a player has an inventory; the plugin leaves any other damager before asking for it.
+        Assert.Contains("$at = $event->getDamager(5);" & vbCrLf & vbTab & "    if(!($at instanceof Player)) return;" & vbCrLf, text)
         Assert.Contains("if($id == 276)", text)
         Assert.Contains("setOnFire(8);", text)
         Assert.Equal(once.Concat(once), twice)
