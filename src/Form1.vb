@@ -21,6 +21,10 @@ Public Class Form1
     ''' must be empty for the result to hold one class.
     ''' </summary>
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If Not Integer.TryParse(TextBox1.Text, Nothing) OrElse Not Integer.TryParse(TextBox2.Text, Nothing) Then
+            MsgBox("アイテムIDと秒数は整数で入力してください。")
+            Return
+        End If
         Dim wfl = New System.IO.StreamWriter("C:\test\Main.php", True, System.Text.Encoding.GetEncoding("shift_jis"))
         wfl.Write("<?php" & vbCrLf &
             vbCrLf &
