@@ -25,8 +25,8 @@ Public Class Form1
             MsgBox("アイテムIDと秒数は整数で入力してください。")
             Return
         End If
-        Dim wfl = New System.IO.StreamWriter("C:\test\Main.php", True, System.Text.Encoding.GetEncoding("shift_jis"))
-        wfl.Write("<?php" & vbCrLf &
+        Dim file = New System.IO.StreamWriter("C:\test\Main.php", True, System.Text.Encoding.GetEncoding("shift_jis"))
+        file.Write("<?php" & vbCrLf &
             vbCrLf &
             "namespace Main;" & vbCrLf &
             vbCrLf &
@@ -53,21 +53,21 @@ Public Class Form1
             vbTab & "     if($id == ")
         ' The item ID is written verbatim as a PHP literal. For example, 276 yields "if($id ==
         ' 276)".
-        wfl.Write(TextBox1.Text)
-        wfl.Write(")" & vbCrLf &
+        file.Write(TextBox1.Text)
+        file.Write(")" & vbCrLf &
             vbTab & "     {" & vbCrLf &
             vbTab & "        $de = $event->getEntity();" & vbCrLf &
             vbTab & "        $de->setOnFire(")
         ' The burn seconds are written verbatim. For example, 5 yields "setOnFire(5);".
-        wfl.Write(TextBox2.Text)
-        wfl.Write(");" & vbCrLf &
+        file.Write(TextBox2.Text)
+        file.Write(");" & vbCrLf &
             vbTab & "      }" & vbCrLf &
             vbTab & "  }" & vbCrLf &
             vbTab & "  }" & vbCrLf &
             "  }" & vbCrLf &
             "}" & vbCrLf &
             "?>")
-        wfl.Close()
+        file.Close()
         MsgBox("Main.phpの書き込みに成功しました。")
     End Sub
 End Class
